@@ -1,0 +1,3 @@
+Public Class Prvfrm
+
+End Class
