@@ -35,7 +35,7 @@ static void trim(const char *s, const char *e, char *out, size_t size) {
     memcpy(out, s, n); out[n] = 0;
 }
 
-/* Finds key in section. Returns the start of the line after the section header in *sec (or NULL),
+/* Finds key in section. Returns where the section's lines end in *sec (NULL with no section),
  * the key line's bounds in line and end, and the value's bounds in val and vend. */
 static int find(const char *text, const char *section, const char *key, const char **sec,
                 const char **line, const char **end, const char **val, const char **vend) {
@@ -51,8 +51,9 @@ static int find(const char *text, const char *section, const char *key, const ch
             q = strchr(name, ']');
             if (q) name[q - name] = 0;
             trim(name + 1, name + strlen(name), name, sizeof name);
+            if (in) *sec = p;
             in = strcasecmp(name, section) == 0;
-            if (in && !*sec) *sec = *e ? e + 1 : e;
+            if (in) *sec = *e ? e + 1 : e;
         } else if (in && (q = memchr(p, '=', e - p)) != NULL) {
             trim(p, q, name, sizeof name);
             if (strcasecmp(name, key) == 0) {
@@ -62,6 +63,7 @@ static int find(const char *text, const char *section, const char *key, const ch
         }
         p = *e ? e + 1 : NULL;
     }
+    if (in) *sec = text + strlen(text);
     return 0;
 }
 
