@@ -1,24 +1,29 @@
 #!/usr/bin/env bash
-# Runs a command on a fresh X display with the openbox window manager, so DRSS's owned forms
-# stack as on Windows, and with an xclip owner holding text on the CLIPBOARD selection, standing
-# in for the Windows clipboard, which always answers. MONO_IOMAP=all lets DRSS's backslash paths
-# stand. The display is ended when the command ends.
+# Runs a command on a fresh X display (Xvfb, 1024x768, without MIT-SHM, under which Mono leaves
+# large pictures unpainted) with the openbox window manager, so DRSS's owned forms stack above
+# their owner as on Windows; the picom compositor, so that, as on Windows' composited desktop,
+# form opacity shows and a form moving over the screen saver leaves what was drawn beneath it;
+# and an xclip owner holding text on the CLIPBOARD selection, standing in for the Windows
+# clipboard, which always answers. MONO_IOMAP=all lets DRSS's backslash paths stand. The display
+# ends with the command.
 #   ./desktop.sh mono src/bin/Release/net48/DRSS.exe /s
 set -u
 n=${DRSS_DISPLAY:-42}
 while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
-Xvfb :$n -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 &
+Xvfb :$n -screen 0 1024x768x24 -nolisten tcp -extension MIT-SHM >/dev/null 2>&1 &
 xvfb=$!
 export DISPLAY=:$n MONO_IOMAP=all
 for i in $(seq 50); do xdpyinfo >/dev/null 2>&1 && break; sleep 0.1; done
 openbox >/dev/null 2>&1 &
 wm=$!
+picom --backend xrender --no-fading-openclose >/dev/null 2>&1 &
+comp=$!
 echo DRSS | xclip -selection clipboard -loops 1000000 >/dev/null 2>&1 &
 clip=$!
 sleep 1
 echo "display $DISPLAY" >&2
 "$@"
 rc=$?
-kill $clip $wm $xvfb 2>/dev/null
+kill $clip $comp $wm $xvfb 2>/dev/null
 wait 2>/dev/null
 exit $rc

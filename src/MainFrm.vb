@@ -114,6 +114,8 @@ Public Class MainFrm
         'マウスカーソルが動いたら、アプリケーションを終了する
         If tiye_cur.X <> CurX Or CurY <> tiye_cur.Y Then
             Application.Exit()
+            ' Exit has disposed the forms, so nothing more may be drawn on them.
+            Exit Sub
         Else
             CurX = tiye_cur.X
             CurY = tiye_cur.Y

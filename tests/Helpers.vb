@@ -20,11 +20,6 @@ Module Helpers
         Loop
     End Sub
 
-    ''' <summary>Raises a control's event the way a user's action does, through its protected On method.</summary>
-    Sub Raise(ByVal control As Object, ByVal method As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {e})
-    End Sub
-
     ''' <summary>Starts DRSS.exe as a user would and returns the process.</summary>
     Function StartDrss(ByVal arguments As String) As Process
         Dim exe As String = Path.Combine(TestContext.CurrentContext.TestDirectory, "DRSS.exe")
@@ -32,4 +27,42 @@ Module Helpers
         info.UseShellExecute = False
         Return Process.Start(info)
     End Function
+    ''' <summary>Starts the screen saver as Class1.Main does for /s, over the given DRSS.INI.</summary>
+    Function StartSaver(ByVal ini As String) As MainFrm
+        UseIni(ini)
+        Dim saver As New MainFrm()
+        saver.Location = New Point(Parameter.area_x, Parameter.area_y)
+        saver.Size = New Size(Parameter.area_width, Parameter.area_height)
+        saver.Show()
+        Return saver
+    End Function
+
+    ''' <summary>Counts the pixels on the screen that the test picks.</summary>
+    Function CountOnScreen(ByVal pick As Func(Of Color, Boolean)) As Integer
+        Dim count As Integer = 0
+        Using shot As New Bitmap(Parameter.area_width, Parameter.area_height)
+            Using g As Graphics = Graphics.FromImage(shot)
+                g.CopyFromScreen(0, 0, 0, 0, shot.Size)
+            End Using
+            For x As Integer = 0 To shot.Width - 1 Step 2
+                For y As Integer = 0 To shot.Height - 1 Step 2
+                    If pick(shot.GetPixel(x, y)) Then count += 1
+                Next
+            Next
+        End Using
+        Return count
+    End Function
+
+    ''' <summary>Calls a private or protected method, as an event or the form's own code does.</summary>
+    Function CallPrivate(ByVal target As Object, ByVal method As String, ParamArray ByVal args() As Object) As Object
+        Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
+    End Sub
 End Module

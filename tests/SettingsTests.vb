@@ -8,7 +8,7 @@
             Assert.AreEqual("3.02", dialog.Ver.Text)
             Assert.AreEqual("L", dialog.VerMode.Text)
             dialog.RunningBar.Value = 2
-            Raise(dialog.RunningBar, "OnScroll", EventArgs.Empty)
+            CallPrivate(dialog.RunningBar, "OnScroll", EventArgs.Empty)
             dialog.TiyeCheck.Checked = True
             dialog.SnowRadio.Checked = True
             dialog.OK_Button.PerformClick()
@@ -41,7 +41,7 @@
             Dim names As New List(Of String)
             For value As Integer = 1 To 5
                 dialog.CarSelectBar.Value = value
-                Raise(dialog.CarSelectBar, "OnScroll", New ScrollEventArgs(ScrollEventType.SmallIncrement, value))
+                CallPrivate(dialog.CarSelectBar, "OnScroll", New ScrollEventArgs(ScrollEventType.SmallIncrement, value))
                 names.Add(dialog.CarName.Text)
                 Assert.IsNotNull(dialog.Meter001.Image)
             Next
