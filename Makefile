@@ -13,5 +13,6 @@ build:
 	  gcc -shared -fPIC -O2 -o $$d/libkernel32.so stubs/kernel32.c && \
 	  gcc -shared -fPIC -O2 -o $$d/libuser32.so stubs/user32.c -lX11 || exit 1; \
 	done
+	gcc -O2 -o $(OUT)/previewhost stubs/previewhost.c -lX11
 
 .PHONY: test build

@@ -41,9 +41,11 @@ Public Class Class1
         s = Left(LTrim(Command), 2)
 
         Select Case s
-            Case "/P\\\", "/p\\\"
+            Case "/P", "/p"
                 'Prv表示
                 Dim Prv As New Prvfrm()
+                ' The host's preview window number follows the mode: "/p 1234".
+                hWnd = Val(Mid(LTrim(Command), 3))
 
                 length = GetWindowRect(hWnd, rct)
 
