@@ -6,7 +6,7 @@ Imports System.Reflection.Emit
 <TestFixture> Public Class AddOnCarTests
     ''' <summary>A new folder holding the stand-in car as NAME.DRD and the given NAME.INI.</summary>
     Private Function Garage(ByVal name As String, ByVal carIni As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "drss-garage-" & Guid.NewGuid().ToString("N"))
+        Dim folder As String = TempName()
         Directory.CreateDirectory(folder)
         IO.File.Copy(Path.Combine(TestContext.CurrentContext.TestDirectory, "CAR.DRD"), Path.Combine(folder, name & ".DRD"))
         IO.File.WriteAllText(Path.Combine(folder, name & ".INI"), carIni)
@@ -89,7 +89,7 @@ Imports System.Reflection.Emit
     <Test> Public Sub AMissingCarFolderForcesTheLEdition()
         UseIni("[DRSS]" & vbLf & "VER=S3.02" & vbLf)
         Assert.AreEqual("L", Parameter.drss_ver)
-        UseIni(DrssIni("S3.02", Path.Combine(Path.GetTempPath(), "drss-no-such-folder")))
+        UseIni(DrssIni("S3.02", TempName()))
         Assert.AreEqual("L", Parameter.drss_ver)
         Assert.AreEqual(5, Parameter.car_select_count)
     End Sub

@@ -4,12 +4,17 @@ Imports System.Reflection
 Module Helpers
     ''' <summary>Writes text to a new INI file, points DRSS at it and reads the settings as Class1.Main does.</summary>
     Function UseIni(ByVal text As String) As String
-        Dim file As String = Path.Combine(Path.GetTempPath(), "drss-" & Guid.NewGuid().ToString("N") & ".ini")
+        Dim file As String = TempName() & ".ini"
         IO.File.WriteAllText(file, text)
         Parameter.drss_ini_file = file
         Parameter.Get_Area()
         Parameter.Get_Parameter()
         Return file
+    End Function
+
+    ''' <summary>A new path in the temporary folder, for a file or folder of a test's own.</summary>
+    Function TempName() As String
+        Return Path.Combine(Path.GetTempPath(), "drss-" & Guid.NewGuid().ToString("N"))
     End Function
 
     Sub Pump(ByVal milliseconds As Integer)
@@ -27,6 +32,7 @@ Module Helpers
         info.UseShellExecute = False
         Return Process.Start(info)
     End Function
+
     ''' <summary>Starts the screen saver as Class1.Main does for /s, over the given DRSS.INI.</summary>
     Function StartSaver(ByVal ini As String) As MainFrm
         UseIni(ini)
@@ -37,13 +43,18 @@ Module Helpers
         Return saver
     End Function
 
+    Function ScreenShot() As Bitmap
+        Dim shot As New Bitmap(Parameter.area_width, Parameter.area_height)
+        Using g As Graphics = Graphics.FromImage(shot)
+            g.CopyFromScreen(0, 0, 0, 0, shot.Size)
+        End Using
+        Return shot
+    End Function
+
     ''' <summary>Counts the pixels on the screen that the test picks.</summary>
     Function CountOnScreen(ByVal pick As Func(Of Color, Boolean)) As Integer
         Dim count As Integer = 0
-        Using shot As New Bitmap(Parameter.area_width, Parameter.area_height)
-            Using g As Graphics = Graphics.FromImage(shot)
-                g.CopyFromScreen(0, 0, 0, 0, shot.Size)
-            End Using
+        Using shot As Bitmap = ScreenShot()
             For x As Integer = 0 To shot.Width - 1 Step 2
                 For y As Integer = 0 To shot.Height - 1 Step 2
                     If pick(shot.GetPixel(x, y)) Then count += 1

@@ -1,7 +1,7 @@
 ''' <summary>The rules under the jobs: INI access through Ini.vb and the Calc functions.</summary>
 <TestFixture> Public Class RulesTests
     <Test> Public Sub PutIniCreatesAndReplacesKeysThatGetIniReadsWithoutCase()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "drss-" & Guid.NewGuid().ToString("N") & ".ini")
+        Dim file As String = TempName() & ".ini"
         Ini.PutIni("OPTION", "RUN", "2", file)
         Ini.PutIni("DRSS", "VER", "L3.02", file)
         Ini.PutIni("OPTION", "TIYE", "1", file)
@@ -13,7 +13,7 @@
     End Sub
 
     <Test> Public Sub GetIniGivesTheDefaultForAMissingFileSectionOrKey()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "drss-" & Guid.NewGuid().ToString("N") & ".ini")
+        Dim file As String = TempName() & ".ini"
         Assert.AreEqual("d", Ini.GetIni("DRSS", "VER", "d", file))
         Ini.PutIni("DRSS", "VER", "S3.10", file)
         Assert.AreEqual("d", Ini.GetIni("CARS", "VER", "d", file))
@@ -21,7 +21,7 @@
     End Sub
 
     <Test> Public Sub GetIniCutsAValueToItsBuffer()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "drss-" & Guid.NewGuid().ToString("N") & ".ini")
+        Dim file As String = TempName() & ".ini"
         Ini.PutIni("CARS", "NAME", New String("x"c, 300), file)
         Assert.AreEqual(254, Ini.GetIni("CARS", "NAME", "", file).Length)
     End Sub

@@ -52,10 +52,7 @@
         Dim behind As List(Of Point) = passed.Where(Function(p) p.X > 5 And p.X < 1000 And p.Y > 5 And p.Y < 740 And
             Math.Abs(p.X - centre.X) + Math.Abs(p.Y - centre.Y) > 200).ToList()
         Assume.That(behind.Count, Iz.GreaterThan(0), "the car did not cross the screen")
-        Using shot As New Bitmap(Parameter.area_width, Parameter.area_height)
-            Using g As Graphics = Graphics.FromImage(shot)
-                g.CopyFromScreen(0, 0, 0, 0, shot.Size)
-            End Using
+        Using shot As Bitmap = ScreenShot()
             Dim marked As Integer = behind.Where(Function(p) shot.GetPixel(p.X, p.Y).GetBrightness() < 0.1).Count()
             Assert.That(marked, Iz.GreaterThan(behind.Count \ 2))
         End Using
