@@ -39,7 +39,9 @@ Module Helpers
         Dim saver As New MainFrm()
         saver.Location = New Point(Parameter.area_x, Parameter.area_y)
         saver.Size = New Size(Parameter.area_width, Parameter.area_height)
+        ' Application.Run, in Class1.Main, shows and activates the form.
         saver.Show()
+        saver.Activate()
         Return saver
     End Function
 

@@ -17,6 +17,36 @@
         Return Application.OpenForms.OfType(Of T)().Where(Function(f) f.Visible And f.Owner Is saver).ToList()
     End Function
 
+    ''' <summary>Whether the form shows on top at its place: somewhere in its bounds that the other
+    ''' form of its kind (the other car or light) does not overlap, a screenshot shows the colour at
+    ''' the centre of its own picture, mixed by its Opacity with MainFrm's picture beneath, or
+    ''' unmixed, as fluxbox at times shows no Opacity.</summary>
+    Private Function ShowsOnTop(ByVal owned As Form, ByVal own As PictureBox) As Boolean
+        Dim picture As Bitmap = CType(saver.PictureBox1.Image, Bitmap)
+        For i As Integer = 1 To 100
+            ' A car that respawns takes another model, so its colour is read anew each time.
+            Dim mine As Color = CType(own.Image, Bitmap).GetPixel(own.Image.Width \ 2, own.Image.Height \ 2)
+            Dim alpha As Double = Math.Min(1, owned.Opacity)
+            Dim others As Rectangle() = saver.OwnedForms.Where(Function(f) f IsNot owned And f.GetType() Is owned.GetType()).Select(Function(f) f.Bounds).ToArray()
+            Dim place As Rectangle = Rectangle.Intersect(owned.Bounds, New Rectangle(0, 0, Parameter.area_width, Parameter.area_height))
+            Using shot As Bitmap = ScreenShot()
+                For x As Integer = place.Left To place.Right - 1 Step 2
+                    For y As Integer = place.Top To place.Bottom - 1 Step 2
+                        Dim seen As Color = shot.GetPixel(x, y), under As Color = picture.GetPixel(x, y), spot As New Point(x, y)
+                        If (Mixes(seen, mine, under, alpha) Or Mixes(seen, mine, under, 1)) And Not others.Any(Function(r) r.Contains(spot)) Then Return True
+                    Next
+                Next
+            End Using
+            Pump(50)
+        Next
+        Return False
+    End Function
+
+    Private Shared Function Mixes(ByVal seen As Color, ByVal form As Color, ByVal under As Color, ByVal alpha As Double) As Boolean
+        Dim near As Func(Of Integer, Integer, Integer, Boolean) = Function(s, f, u) Math.Abs(s - alpha * f - (1 - alpha) * u) < 3
+        Return near(seen.R, form.R, under.R) And near(seen.G, form.G, under.G) And near(seen.B, form.B, under.B)
+    End Function
+
     <Test> Public Sub OneCarDrivesWithItsDust()
         saver = StartSaver("[OPTION]" & vbLf & "RUN=1" & vbLf)
         Pump(300)
@@ -32,6 +62,7 @@
         Pump(300)
         Dim cars As List(Of Frm_Car) = Forms(Of Frm_Car)()
         Assert.AreEqual(2, cars.Count)
+        Assert.IsTrue(cars.All(Function(car) ShowsOnTop(car, car.Car)), "a car hides under MainFrm")
         For i As Integer = 1 To 10
             For Each car As Frm_Car In cars
                 CallPrivate(car, "CarReSet")
@@ -61,7 +92,9 @@
     <Test> Public Sub NightDarkensThePictureAndLightsTheCarsWithoutDust()
         saver = StartSaver("[OPTION]" & vbLf & "RUN=2" & vbLf & "NIGHT=1" & vbLf)
         Pump(300)
-        Assert.AreEqual(2, Forms(Of Frm_Light)().Count)
+        Dim lights As List(Of Frm_Light) = Forms(Of Frm_Light)()
+        Assert.AreEqual(2, lights.Count)
+        Assert.IsTrue(lights.All(Function(light) ShowsOnTop(light, light.Light)), "a light hides under MainFrm")
         Assert.AreEqual(0, Forms(Of Frm_Dust)().Count)
         Assert.That(CType(saver.PictureBox1.Image, Bitmap).GetPixel(10, 10).GetBrightness(), Iz.LessThan(0.2))
     End Sub
