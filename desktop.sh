@@ -32,9 +32,8 @@ sleep 1
 echo "display $DISPLAY" >&2
 "$@"
 rc=$?
-# fluxbox hangs when the X server goes before it.
-kill $clip $comp $wm 2>/dev/null
-wait $clip $comp $wm 2>/dev/null
-kill $xvfb
+# fluxbox may hang on a TERM signal, so it is killed outright.
+{ kill -KILL $wm; wait $wm; } 2>/dev/null
+kill $clip $comp $xvfb 2>/dev/null
 wait 2>/dev/null
 exit $rc
