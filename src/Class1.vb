@@ -17,7 +17,7 @@ Public Class Class1
     Public Declare Function SetParent Lib "user32" (ByVal hWndChild As Integer, ByVal hWndNewParent As Integer) As Integer
     Public Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
     Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
-    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpClassName As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpWindowName As String) As Integer
 
     Public Const GWL_STYLE As Short = -16
     Public Const WS_CHILD As Integer = &H40000000
@@ -31,9 +31,9 @@ Public Class Class1
         Call Get_Area()
         Call Get_Parameter()
 
-        ' A window already titled MainFrm or OptDlg means another copy is running, so this one
-        ' exits at once.
-        If FindWindow(Nothing, "MainFrm") <> 0 Or FindWindow(Nothing, "OptDlg") <> 0 Then
+        ' A window already titled MainFrm (the screen saver) or DRSS設定 (the settings dialog)
+        ' means another copy is running, so this one exits at once.
+        If FindWindow(Nothing, "MainFrm") <> 0 Or FindWindow(Nothing, "DRSS設定") <> 0 Then
             End
         End If
 

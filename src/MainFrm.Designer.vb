@@ -85,7 +85,7 @@ Partial Class MainFrm
         Me.Name = "MainFrm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = "Form1"
+        Me.Text = "MainFrm"
         Me.TopMost = True
         Me.TransparencyKey = System.Drawing.Color.Transparent
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()

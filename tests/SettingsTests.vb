@@ -52,16 +52,21 @@
     End Sub
 
     <Test> Public Sub AStartExitsAtOnceWhileAnotherCopysWindowIsOpen()
-        Using other As New Form()
-            other.Text = "OptDlg"
-            other.Show()
-            Pump(300)
-            Using drss As Process = StartDrss("/c")
-                Dim ended As Boolean = drss.WaitForExit(20000)
-                If Not ended Then drss.Kill()
-                Assert.IsTrue(ended, "DRSS kept running beside the window titled OptDlg")
-                Assert.AreEqual(0, drss.ExitCode)
+        UseIni("")
+        For Each other As Form In {New OptFrm(), New MainFrm()}
+            Using other
+                other.Show()
+                Pump(300)
+                Using drss As Process = StartDrss("/c")
+                    Dim ended As Boolean = drss.WaitForExit(20000)
+                    If Not ended Then drss.Kill()
+                    Assert.IsTrue(ended, "DRSS kept running beside an open " & other.Name)
+                    Assert.AreEqual(0, drss.ExitCode)
+                End Using
+                For Each owned As Form In other.OwnedForms
+                    owned.Close()
+                Next
             End Using
-        End Using
+        Next
     End Sub
 End Class
