@@ -19,8 +19,7 @@
 
     ''' <summary>Whether the form shows on top at its place: somewhere in its bounds that the other
     ''' form of its kind (the other car or light) does not overlap, a screenshot shows the colour at
-    ''' the centre of its own picture, mixed by its Opacity with MainFrm's picture beneath, or
-    ''' unmixed, as fluxbox at times shows no Opacity.</summary>
+    ''' the centre of its own picture, mixed by its Opacity with MainFrm's picture beneath.</summary>
     Private Function ShowsOnTop(ByVal owned As Form, ByVal own As PictureBox) As Boolean
         Dim picture As Bitmap = CType(saver.PictureBox1.Image, Bitmap)
         For i As Integer = 1 To 100
@@ -33,7 +32,7 @@
                 For x As Integer = place.Left To place.Right - 1 Step 2
                     For y As Integer = place.Top To place.Bottom - 1 Step 2
                         Dim seen As Color = shot.GetPixel(x, y), under As Color = picture.GetPixel(x, y), spot As New Point(x, y)
-                        If (Mixes(seen, mine, under, alpha) Or Mixes(seen, mine, under, 1)) And Not others.Any(Function(r) r.Contains(spot)) Then Return True
+                        If Mixes(seen, mine, under, alpha) And Not others.Any(Function(r) r.Contains(spot)) Then Return True
                     Next
                 Next
             End Using
@@ -53,8 +52,10 @@
         Dim x As Integer = Parameter.Sharing_Center(0, 0), y As Integer = Parameter.Sharing_Center(0, 1)
         Pump(500)
         Assert.AreNotEqual(New Point(x, y), New Point(Parameter.Sharing_Center(0, 0), Parameter.Sharing_Center(0, 1)))
-        Assert.AreEqual(1, Forms(Of Frm_Car)().Count)
+        Dim cars As List(Of Frm_Car) = Forms(Of Frm_Car)()
+        Assert.AreEqual(1, cars.Count)
         Assert.AreEqual(1, Forms(Of Frm_Dust)().Count)
+        Assert.IsTrue(ShowsOnTop(cars(0), cars(0).Car), "the car hides under MainFrm")
     End Sub
 
     <Test> Public Sub TwoCarsDriveAndEachRespawnsAsAnotherModelThanItsPartner()
