@@ -22,6 +22,8 @@ Public Class Frm_Car
     Dim car_speedY As Integer
     Dim car_width As Integer
     Dim car_height As Integer
+    ' One generator for all cars: generators made within one clock tick share their seed.
+    Shared rnd As New Random
 
     ''' <summary>
     ''' Order matters: pick the car and spawn point, compute its points, copy them to the Old arrays
@@ -196,8 +198,6 @@ Public Class Frm_Car
     End Sub
 
     Private Sub CarTurn()
-        Dim rnd As New Random
-
         Select Case Me.car_turn
             Case 0
 
@@ -296,7 +296,6 @@ Public Class Frm_Car
     End Sub
 
     Private Sub CarReSet()
-        Dim rnd As New Random
         Dim area As Integer
 
         ' The outgoing car's state is saved before car_no is replaced.
@@ -408,8 +407,11 @@ Public Class Frm_Car
     End Sub
 
     Private Sub CarImageSet()
-        ' Color.Black matches the form's TransparencyKey. Refresh repaints the box at once.
+        ' Color.Black matches the form's TransparencyKey. Refresh repaints the box at once. The
+        ' bitmap that the new one replaces is freed.
+        Dim old As Image = Me.Car.Image
         Me.Car.Image = Rotate(Me.Palette1.Image, Me.car_img_dir, Color.Black)
+        If Not old Is Nothing Then old.Dispose()
         Me.Car.Refresh()
     End Sub
 

@@ -45,18 +45,25 @@ Public Class Frm_Dust
         Me.Top = CInt((Sharing_Center(obj_no, 1) - Me.Height / 2))
 
         ' Turn 0 shows the unrotated PictureBox1 image. CarImageSet draws only for -1 and 1, and
-        ' any other value keeps the previous frame.
+        ' any other value keeps the previous frame. A rotated frame that is replaced is freed.
+        Dim old As Image = Dust.Image
         If dust_turn = 0 Then
             Dust.Image = PictureBox1.Image
         Else
             CarImageSet()
         End If
+        If Not (old Is Nothing Or old Is Dust.Image Or old Is PictureBox1.Image) Then old.Dispose()
     End Sub
     Private Sub CarImageSet()
+        ' Each read of an image list gives a copy, freed once it is turned.
         If dust_turn = -1 Then
-            Dust.Image = Rotate(L_Dust_List.Images(dust_no), dust_img_dir, Color.Gray)
+            Using frame As Image = L_Dust_List.Images(dust_no)
+                Dust.Image = Rotate(frame, dust_img_dir, Color.Gray)
+            End Using
         ElseIf dust_turn = 1 Then
-            Dust.Image = Rotate(R_Dust_List.Images(dust_no), dust_img_dir, Color.Gray)
+            Using frame As Image = R_Dust_List.Images(dust_no)
+                Dust.Image = Rotate(frame, dust_img_dir, Color.Gray)
+            End Using
         End If
     End Sub
     Sub Object_No(ByVal o_no As Integer)

@@ -41,8 +41,10 @@ Public Class Frm_Light
         CarImageSet()
     End Sub
     Private Sub CarImageSet()
-        ' A new rotated bitmap is built on every tick.
+        ' A new rotated bitmap is built on every tick, and the one it replaces is freed.
+        Dim old As Image = Light.Image
         Light.Image = Rotate(Palette1.Image, light_img_dir, Color.Gray)
+        If Not old Is Nothing Then old.Dispose()
         Light.Refresh()
     End Sub
     Sub Object_No(ByVal o_no As Integer)

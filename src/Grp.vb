@@ -35,6 +35,9 @@ Module Grp
         g.Transform = m
 
         g.DrawImage(img, New Point(0, 0))
+        g.Dispose()
+        m.Dispose()
+        img.Dispose()
         Return dst
     End Function
 End Module

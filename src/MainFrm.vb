@@ -15,6 +15,8 @@ Public Class MainFrm
 
     '軌跡の色
     Dim tiye_color As Color = Color.Black
+    ' One generator for every tick: generators made within one clock tick share their seed.
+    Shared rnd As New Random
     Private Sub Frm_Screen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ra As New Random
 
@@ -159,6 +161,7 @@ Public Class MainFrm
         ' the box wipes the marks.
         g.DrawLine(pen, x1, y1, x2, y2)
         g.Dispose()
+        pen.Dispose()
     End Sub
 
 
@@ -204,13 +207,15 @@ Public Class MainFrm
         ia.SetColorMatrix(cm)
         '画像を描画する
         dg.DrawImage(SourceImage, New Rectangle(New Point(0, 0), SourceImage.Size), 0, 0, SourceImage.Width, SourceImage.Height, GraphicsUnit.Pixel, ia)
+        dg.Dispose()
+        ia.Dispose()
         Return dstbmp
 
     End Function
 
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        Dim ra As New Random
-        Dim ra2 As New Random
+        Dim ra As Random = rnd
+        Dim ra2 As Random = rnd
         Dim x As Integer
         Dim y As Integer
         Dim g As Graphics = PictureBox1.CreateGraphics()

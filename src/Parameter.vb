@@ -262,21 +262,27 @@ Module Parameter
                 If My.Computer.FileSystem.FileExists(drd_file_name) = True Then
 
                     'オブジェクト作成
-                    cl = Activator.CreateInstanceFrom(drd_file_name, objectName)
-                    ' The .DRD file is loaded as an assembly and must contain the type
-                    ' drd.Parameters. Its members are called late-bound, so their names are
-                    ' checked only at run time, and Set_Parameter has to run before any of them
-                    ' are read.
-                    Dim instance As Object = cl.Unwrap()
+                    Dim instance As Object
+                    Try
+                        cl = Activator.CreateInstanceFrom(drd_file_name, objectName)
+                        ' The .DRD file is loaded as an assembly and must contain the type
+                        ' drd.Parameters. Its members are called late-bound, so their names are
+                        ' checked only at run time, and Set_Parameter has to run before any of
+                        ' them are read.
+                        instance = cl.Unwrap()
 
-                    ' 初期化
-                    instance.Set_Parameter()
+                        ' 初期化
+                        instance.Set_Parameter()
+                    Catch ex As Exception
+                        ' A file that fails to load as an add-on leaves slot i with its built-in
+                        ' resource values, and the other slots still load.
+                        Continue For
+                    End Try
 
                     ' プロパティポインタ
                     Try
                         ' Late-bound read: an add-on with no ver member lands in the Catch and
-                        ' counts as version 0, so it is ignored. Only this read is guarded; an
-                        ' exception from CreateInstanceFrom or Set_Parameter leaves the method.
+                        ' counts as version 0, so it is ignored.
                         drd_ver = instance.ver
                     Catch ex As Exception
                         drd_ver = 0
@@ -316,6 +322,7 @@ Module Parameter
                         'パラメータはINIファイルに保存されている情報を優先
                         car_name(i) = Ini.GetIni("CARS", "NAME", car_name(i), drd_ini_file_name)
                         car_love(i) = Val(Ini.GetIni("CARS", "LOVE", car_love(i), drd_ini_file_name))
+                        car_fuelmax(i) = Val(Ini.GetIni("CARS", "FUELMAX", car_fuelmax(i), drd_ini_file_name))
 
                         ' The T edition skips the saved counts, dirt and pain. Runs, washes and
                         ' repairs stay 0 from the ReDim, and dirt and pain keep the add-on's
@@ -478,8 +485,7 @@ Module Parameter
                     f_size(i) = Val(My.Resources.az1h_size.Substring(0, My.Resources.az1h_size.IndexOf(",")))
                     r_size(i) = Val(My.Resources.az1h_size.Substring(My.Resources.az1h_size.IndexOf(",") + 1))
             End Select
-            ' Fuel capacity is set only here, and Get_DrdIniFile does not change it, so add-on
-            ' cars also start at 100.
+            ' Fuel capacity starts at 100; Get_DrdIniFile reads an add-on's saved FUELMAX over it.
             car_fuelmax(i) = 100
         Next i
     End Sub

@@ -71,6 +71,24 @@ Module Helpers
         Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Function
 
+    ''' <summary>Runs a form's drawing step twice and tells whether the second run frees the
+    ''' picture that the first one drew and keeps its own.</summary>
+    Function FreesTheFormerPicture(ByVal form As Object, ByVal box As PictureBox, ByVal method As String, ParamArray ByVal args() As Object) As Boolean
+        CallPrivate(form, method, args)
+        Dim former As Image = box.Image
+        CallPrivate(form, method, args)
+        Return former IsNot box.Image And Freed(former) And Not Freed(box.Image)
+    End Function
+
+    ''' <summary>Whether the picture was disposed: GDI+ then refuses to read its size.</summary>
+    Function Freed(ByVal picture As Image) As Boolean
+        Try
+            Return picture.Width < 0
+        Catch ex As ArgumentException
+            Return True
+        End Try
+    End Function
+
     Function Field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function

@@ -56,6 +56,15 @@
         Assert.AreEqual(1, cars.Count)
         Assert.AreEqual(1, Forms(Of Frm_Dust)().Count)
         Assert.IsTrue(ShowsOnTop(cars(0), cars(0).Car), "the car hides under MainFrm")
+        Assert.IsTrue(FreesTheFormerPicture(cars(0), cars(0).Car, "CarImageSet"))
+        ' Dust turned one way is drawn anew each tick; with no turn it shows no rotated frame.
+        Dim dust As Frm_Dust = Forms(Of Frm_Dust)()(0)
+        Parameter.Sharing_Turn(0) = 1
+        Assert.IsTrue(FreesTheFormerPicture(dust, dust.Dust, "DustMove"))
+        Dim turned As Image = dust.Dust.Image
+        Parameter.Sharing_Turn(0) = 0
+        CallPrivate(dust, "DustMove")
+        Assert.IsTrue(Freed(turned))
     End Sub
 
     <Test> Public Sub TwoCarsDriveAndEachRespawnsAsAnotherModelThanItsPartner()
@@ -96,6 +105,7 @@
         Dim lights As List(Of Frm_Light) = Forms(Of Frm_Light)()
         Assert.AreEqual(2, lights.Count)
         Assert.IsTrue(lights.All(Function(light) ShowsOnTop(light, light.Light)), "a light hides under MainFrm")
+        Assert.IsTrue(FreesTheFormerPicture(lights(0), lights(0).Light, "CarImageSet"))
         Assert.AreEqual(0, Forms(Of Frm_Dust)().Count)
         Assert.That(CType(saver.PictureBox1.Image, Bitmap).GetPixel(10, 10).GetBrightness(), Iz.LessThan(0.2))
     End Sub

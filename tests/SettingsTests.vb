@@ -48,6 +48,7 @@
             CollectionAssert.AreEqual({"TYPE HEDGEHOG SPEC", "TYPE AZ", "TYPE BT", "TYPE CAP", "TYPE CPN"}, names)
             Pump(300)
             Assert.IsNotNull(dialog.CarSelect.Image)
+            Assert.IsTrue(FreesTheFormerPicture(dialog, dialog.CarSelect, "Timer1_Tick", Nothing, EventArgs.Empty))
         End Using
     End Sub
 
