@@ -29,7 +29,7 @@ Public Class Frm_Car
     ''' Order matters: pick the car and spawn point, compute its points, copy them to the Old arrays
     ''' so both sets match on the first tick, then set the speed.
     ''' </summary>
-    Private Sub Frm_Car1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Car_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Car.Left = 0
         Me.Car.Top = 0

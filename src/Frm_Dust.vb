@@ -44,17 +44,17 @@ Public Class Frm_Dust
         Me.Left = CInt((Sharing_Center(obj_no, 0) - Me.Width / 2))
         Me.Top = CInt((Sharing_Center(obj_no, 1) - Me.Height / 2))
 
-        ' Turn 0 shows the unrotated PictureBox1 image. CarImageSet draws only for -1 and 1, and
+        ' Turn 0 shows the unrotated PictureBox1 image. DustImageSet draws only for -1 and 1, and
         ' any other value keeps the previous frame. A rotated frame that is replaced is freed.
         Dim old As Image = Dust.Image
         If dust_turn = 0 Then
             Dust.Image = PictureBox1.Image
         Else
-            CarImageSet()
+            DustImageSet()
         End If
         If Not (old Is Nothing Or old Is Dust.Image Or old Is PictureBox1.Image) Then old.Dispose()
     End Sub
-    Private Sub CarImageSet()
+    Private Sub DustImageSet()
         ' Each read of an image list gives a copy, freed once it is turned.
         If dust_turn = -1 Then
             Using frame As Image = L_Dust_List.Images(dust_no)

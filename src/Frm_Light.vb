@@ -6,7 +6,7 @@ Public Class Frm_Light
     Dim light_width As Integer
     Dim light_height As Integer
 
-    Private Sub Frm_Car1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Light_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Palette1 is AutoSize, so its size is the glow image's size. The window is made square
         ' from its width.
         image_width = Palette1.Width
@@ -38,9 +38,9 @@ Public Class Frm_Light
         ' This centres the window on the tracked point, e.g. width 100 at x 300 gives Left 250.
         Me.Left = CInt((Sharing_Light(obj_no, 0) - Me.Width / 2))
         Me.Top = CInt((Sharing_Light(obj_no, 1) - Me.Height / 2))
-        CarImageSet()
+        LightImageSet()
     End Sub
-    Private Sub CarImageSet()
+    Private Sub LightImageSet()
         ' A new rotated bitmap is built on every tick, and the one it replaces is freed.
         Dim old As Image = Light.Image
         Light.Image = Rotate(Palette1.Image, light_img_dir, Color.Gray)

@@ -17,7 +17,7 @@ Public Class MainFrm
     Dim tiye_color As Color = Color.Black
     ' One generator for every tick: generators made within one clock tick share their seed.
     Shared rnd As New Random
-    Private Sub Frm_Screen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ra As New Random
 
         'マウスカーソル移動量を取得
@@ -107,7 +107,7 @@ Public Class MainFrm
         End If
     End Sub
 
-    Private Sub Frm_screen_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub MainFrm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Application.Exit()
     End Sub
 

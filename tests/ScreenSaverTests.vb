@@ -105,7 +105,7 @@
         Dim lights As List(Of Frm_Light) = Forms(Of Frm_Light)()
         Assert.AreEqual(2, lights.Count)
         Assert.IsTrue(lights.All(Function(light) ShowsOnTop(light, light.Light)), "a light hides under MainFrm")
-        Assert.IsTrue(FreesTheFormerPicture(lights(0), lights(0).Light, "CarImageSet"))
+        Assert.IsTrue(FreesTheFormerPicture(lights(0), lights(0).Light, "LightImageSet"))
         Assert.AreEqual(0, Forms(Of Frm_Dust)().Count)
         Assert.That(CType(saver.PictureBox1.Image, Bitmap).GetPixel(10, 10).GetBrightness(), Iz.LessThan(0.2))
     End Sub
