@@ -17,7 +17,7 @@ Public Class Frm_Car
     Dim car_turn_dir As Integer
     Dim car_turnrag As Integer = 0
 
-    Dim pich As Integer
+    Dim speed As Integer
     Dim car_speedX As Integer
     Dim car_speedY As Integer
     Dim car_width As Integer
@@ -58,8 +58,8 @@ Public Class Frm_Car
     ''' </summary>
     Private Sub CarSet(ByVal direct As Integer)
         Dim angle As Integer = 360 - direct
-        Dim my_sin As Double
-        Dim my_cos As Double
+        Dim turned_y As Double
+        Dim turned_x As Double
         Dim x_pos As Integer
         Dim y_pos As Integer
 
@@ -72,10 +72,10 @@ Public Class Frm_Car
         'center
         x_pos = center_xpos - Me.car_X
         y_pos = center_ypos - Me.car_Y
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        center_xpos = my_cos + Me.car_X
-        center_ypos = my_sin + Me.car_Y
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        center_xpos = turned_x + Me.car_X
+        center_ypos = turned_y + Me.car_Y
 
         'light
         Dim light_xpos As Integer = Me.car_X + Light_x(Me.car_no) + (car_speed(Me.car_no) * -1)
@@ -83,10 +83,10 @@ Public Class Frm_Car
 
         x_pos = light_xpos - Me.car_X
         y_pos = light_ypos - Me.car_Y
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        light_xpos = my_cos + Me.car_X
-        light_ypos = my_sin + Me.car_Y
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        light_xpos = turned_x + Me.car_X
+        light_ypos = turned_y + Me.car_Y
 
         'front_left
         Dim front_left_xpos As Integer = center_xpos + F_Lx(Me.car_no)
@@ -107,34 +107,34 @@ Public Class Frm_Car
         'front_left
         x_pos = front_left_xpos - center_xpos
         y_pos = front_left_ypos - center_ypos
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        front_left_xpos = my_cos + center_xpos
-        front_left_ypos = my_sin + center_ypos
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        front_left_xpos = turned_x + center_xpos
+        front_left_ypos = turned_y + center_ypos
 
         'front_right
         x_pos = front_right_xpos - center_xpos
         y_pos = front_right_ypos - center_ypos
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        front_right_xpos = my_cos + center_xpos
-        front_right_ypos = my_sin + center_ypos
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        front_right_xpos = turned_x + center_xpos
+        front_right_ypos = turned_y + center_ypos
 
         'rear_left
         x_pos = rear_left_xpos - center_xpos
         y_pos = rear_left_ypos - center_ypos
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        rear_left_xpos = my_cos + center_xpos
-        rear_left_ypos = my_sin + center_ypos
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        rear_left_xpos = turned_x + center_xpos
+        rear_left_ypos = turned_y + center_ypos
 
         'rear_rignt
         x_pos = rear_right_xpos - center_xpos
         y_pos = rear_right_ypos - center_ypos
-        my_cos = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
-        my_sin = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
-        rear_right_xpos = my_cos + center_xpos
-        rear_right_ypos = my_sin + center_ypos
+        turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos
+        turned_y = Math.Sin(-ToRadian(angle)) * x_pos + Math.Cos(ToRadian(angle)) * y_pos
+        rear_right_xpos = turned_x + center_xpos
+        rear_right_ypos = turned_y + center_ypos
 
         '物体位置保存
         Sharing_Center(Me.obj_no, 0) = center_xpos
@@ -356,7 +356,7 @@ Public Class Frm_Car
         Me.Width = Me.Car.Width
         Me.Height = Me.Car.Height
 
-        Me.pich = car_speed(Me.car_no)
+        Me.speed = car_speed(Me.car_no)
         ' 1 to 4 picks the spawn edge: top heading down (27), right heading left (0), bottom
         ' heading up (9), left heading right (18).
         area = rnd.Next(1, 5)
@@ -387,22 +387,22 @@ Public Class Frm_Car
     End Sub
 
     ''' <summary>
-    ''' Splits pich linearly between x and y, so the two parts sum to pich before rounding. Notch 0
-    ''' is left, 9 up, 18 right, 27 down. With pich 9, notch 4 gives X -5 and Y -4.
+    ''' Splits speed linearly between x and y, so the two parts sum to speed before rounding. Notch 0
+    ''' is left, 9 up, 18 right, 27 down. With speed 9, notch 4 gives X -5 and Y -4.
     ''' </summary>
     Private Sub CarDirect()
         If Me.car_dir >= 0 And Me.car_dir <= 9 Then
-            Me.car_speedX = ToHalfAdjust((Me.pich / 9) * (9 - Me.car_dir) * -1, 0)
-            Me.car_speedY = ToHalfAdjust((Me.pich / 9) * Me.car_dir * -1, 0)
+            Me.car_speedX = ToHalfAdjust((Me.speed / 9) * (9 - Me.car_dir) * -1, 0)
+            Me.car_speedY = ToHalfAdjust((Me.speed / 9) * Me.car_dir * -1, 0)
         ElseIf Me.car_dir >= 10 And Me.car_dir <= 18 Then
-            Me.car_speedX = ToHalfAdjust((Me.pich / 9) * (9 - (18 - Me.car_dir)), 0)
-            Me.car_speedY = ToHalfAdjust((Me.pich / 9) * (18 - Me.car_dir) * -1, 0)
+            Me.car_speedX = ToHalfAdjust((Me.speed / 9) * (9 - (18 - Me.car_dir)), 0)
+            Me.car_speedY = ToHalfAdjust((Me.speed / 9) * (18 - Me.car_dir) * -1, 0)
         ElseIf Me.car_dir >= 19 And Me.car_dir <= 27 Then
-            Me.car_speedX = ToHalfAdjust((Me.pich / 9) * (9 - (36 - Me.car_dir)) * -1, 0)
-            Me.car_speedY = ToHalfAdjust((Me.pich / 9) * (18 - Me.car_dir) * -1, 0)
+            Me.car_speedX = ToHalfAdjust((Me.speed / 9) * (9 - (36 - Me.car_dir)) * -1, 0)
+            Me.car_speedY = ToHalfAdjust((Me.speed / 9) * (18 - Me.car_dir) * -1, 0)
         ElseIf Me.car_dir >= 28 And Me.car_dir <= 36 Then
-            Me.car_speedX = ToHalfAdjust((Me.pich / 9) * (9 - (36 - Me.car_dir)) * -1, 0)
-            Me.car_speedY = ToHalfAdjust((Me.pich / 9) * (36 - Me.car_dir), 0)
+            Me.car_speedX = ToHalfAdjust((Me.speed / 9) * (9 - (36 - Me.car_dir)) * -1, 0)
+            Me.car_speedY = ToHalfAdjust((Me.speed / 9) * (36 - Me.car_dir), 0)
         End If
     End Sub
 

@@ -3,7 +3,7 @@
 <TestFixture> Public Class CarRulesTests
     <Test> Public Sub CarDirectSplitsTheSpeedByTravelNotch()
         Using car As New Frm_Car()
-            SetField(car, "pich", 9)
+            SetField(car, "speed", 9)
             For Each notch As Integer() In {({0, -9, 0}), ({4, -5, -4}), ({9, 0, -9}), ({13, 4, -5}), ({18, 9, 0}), ({27, 0, 9}), ({31, -4, 5})}
                 SetField(car, "car_dir", notch(0))
                 CallPrivate(car, "CarDirect")
