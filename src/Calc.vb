@@ -33,18 +33,14 @@ Module Calc
     End Function
 
     '解析する文字列をBase-16表現からDecimalに変換します
-    Public Function Hex2Dec(ByVal dValue As String) As Integer
-        Dim returnData As Integer
-        returnData = Convert.ToInt32(dValue, 16)
-        Return returnData
+    Public Function Hex2Dec(ByVal hexValue As String) As Integer
+        Return Convert.ToInt32(hexValue, 16)
     End Function
 
     'Decimalをhexに
     Public Function Dec2Hex(ByVal dValue As Integer) As String
-        Dim ReturnData As String
         ' Right keeps the last four digits, so 255 gives "00ff" and higher digits are dropped.
-        ReturnData = Right("0000" & Convert.ToString(dValue, 16), 4)
-        Return ReturnData
+        Return Right("0000" & Convert.ToString(dValue, 16), 4)
     End Function
 
 End Module

@@ -23,8 +23,7 @@ Public Class Class1
     Public Const WS_CHILD As Integer = &H40000000
 
     Public Shared Sub Main()
-        Dim length As Integer
-        Dim ptr As Integer
+        Dim style As Integer
         Dim rct As Rect
         Dim hWnd As Integer
 
@@ -47,7 +46,7 @@ Public Class Class1
                 ' The host's preview window number follows the mode: "/p 1234".
                 hWnd = Val(Mid(LTrim(Command), 3))
 
-                length = GetWindowRect(hWnd, rct)
+                GetWindowRect(hWnd, rct)
 
                 Prv.Width = rct.Right - rct.Left
                 Prv.Height = rct.Bottom - rct.Top
@@ -56,9 +55,9 @@ Public Class Class1
 
                 ' WS_CHILD is added before SetParent so the preview form is embedded as a child
                 ' window rather than floating on top.
-                ptr = GetWindowLong(Prv.Handle.ToInt32, GWL_STYLE)
-                length = SetWindowLong(Prv.Handle.ToInt32, GWL_STYLE, ptr Or WS_CHILD)
-                length = SetParent(Prv.Handle.ToInt32, hWnd)
+                style = GetWindowLong(Prv.Handle.ToInt32, GWL_STYLE)
+                SetWindowLong(Prv.Handle.ToInt32, GWL_STYLE, style Or WS_CHILD)
+                SetParent(Prv.Handle.ToInt32, hWnd)
 
                 Prv.Text = Str(rct.Left)
 

@@ -18,8 +18,6 @@ Public Class MainFrm
     ' One generator for every tick: generators made within one clock tick share their seed.
     Shared rnd As New Random
     Private Sub MainFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ra As New Random
-
         'マウスカーソル移動量を取得
         CurX = Cursor.Position.X
         CurY = Cursor.Position.Y
@@ -112,15 +110,15 @@ Public Class MainFrm
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim tiye_cur As Point = Cursor.Position
+        Dim cursor_pos As Point = Cursor.Position
         'マウスカーソルが動いたら、アプリケーションを終了する
-        If tiye_cur.X <> CurX Or CurY <> tiye_cur.Y Then
+        If cursor_pos.X <> CurX Or CurY <> cursor_pos.Y Then
             Application.Exit()
             ' Exit has disposed the forms, so nothing more may be drawn on them.
             Exit Sub
         Else
-            CurX = tiye_cur.X
-            CurY = tiye_cur.Y
+            CurX = cursor_pos.X
+            CurY = cursor_pos.Y
         End If
 
         If Tiye_Line = 1 Then
@@ -214,35 +212,33 @@ Public Class MainFrm
     End Function
 
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        Dim ra As Random = rnd
-        Dim ra2 As Random = rnd
         Dim x As Integer
         Dim y As Integer
         Dim g As Graphics = PictureBox1.CreateGraphics()
         ' The colour is chosen once per tick, so all ten leaves drawn in one tick share it.
-        Dim cop As Integer = ra2.Next(0, 3)
+        Dim leaf_color As Integer = rnd.Next(0, 3)
         ' Ten flakes, petals or leaves are added per tick. Load sets the rate at 1, 50 or 200 ms.
         For i As Integer = 1 To 10
 
             ' Next excludes its upper bound, so x stays within 0 to area_width - 1.
-            x = ra.Next(0, area_width)
-            y = ra.Next(0, area_height)
+            x = rnd.Next(0, area_width)
+            y = rnd.Next(0, area_height)
 
             If Snow_Run = 1 Then
                 g.FillEllipse(Brushes.White, x, y, 3, 3)
             ElseIf Sakura_Run = 1 Then
                 ' A 330° sweep leaves a 30° notch in each petal.
-                g.FillPie(Brushes.Pink, x, y, 8, 8, ra2.Next(0, 360), 330)
+                g.FillPie(Brushes.Pink, x, y, 8, 8, rnd.Next(0, 360), 330)
             ElseIf Kouyou_Run = 1 Then
-                Select Case cop
+                Select Case leaf_color
                     Case 0
-                        g.FillPie(Brushes.DarkOrange, x, y, 15, 15, ra2.Next(0, 360), 100)
+                        g.FillPie(Brushes.DarkOrange, x, y, 15, 15, rnd.Next(0, 360), 100)
 
                     Case 1
-                        g.FillPie(Brushes.Chocolate, x, y, 15, 15, ra2.Next(0, 360), 100)
+                        g.FillPie(Brushes.Chocolate, x, y, 15, 15, rnd.Next(0, 360), 100)
 
                     Case 2
-                        g.FillPie(Brushes.Crimson, x, y, 15, 15, ra2.Next(0, 360), 100)
+                        g.FillPie(Brushes.Crimson, x, y, 15, 15, rnd.Next(0, 360), 100)
 
                 End Select
             End If
