@@ -137,23 +137,23 @@ Public Class Frm_Car
         rear_right_ypos = turned_y + center_ypos
 
         '物体位置保存
-        Sharing_Center(Me.obj_no, 0) = center_xpos
-        Sharing_Center(Me.obj_no, 1) = center_ypos
+        Sharing_Center(Me.obj_no, _X) = center_xpos
+        Sharing_Center(Me.obj_no, _Y) = center_ypos
         Sharing_Dir(Me.obj_no) = Me.car_img_dir
         Sharing_Turn(Me.obj_no) = Me.car_turn
 
-        Sharing_Light(Me.obj_no, 0) = light_xpos
-        Sharing_Light(Me.obj_no, 1) = light_ypos
+        Sharing_Light(Me.obj_no, _X) = light_xpos
+        Sharing_Light(Me.obj_no, _Y) = light_ypos
 
-        Sharing_Front_Left(Me.obj_no, 0) = front_left_xpos
-        Sharing_Front_Left(Me.obj_no, 1) = front_left_ypos
-        Sharing_Front_Right(Me.obj_no, 0) = front_right_xpos
-        Sharing_Front_Right(Me.obj_no, 1) = front_right_ypos
+        Sharing_Front_Left(Me.obj_no, _X) = front_left_xpos
+        Sharing_Front_Left(Me.obj_no, _Y) = front_left_ypos
+        Sharing_Front_Right(Me.obj_no, _X) = front_right_xpos
+        Sharing_Front_Right(Me.obj_no, _Y) = front_right_ypos
 
-        Sharing_Rear_Left(Me.obj_no, 0) = rear_left_xpos
-        Sharing_Rear_Left(Me.obj_no, 1) = rear_left_ypos
-        Sharing_Rear_Right(Me.obj_no, 0) = rear_right_xpos
-        Sharing_Rear_Right(Me.obj_no, 1) = rear_right_ypos
+        Sharing_Rear_Left(Me.obj_no, _X) = rear_left_xpos
+        Sharing_Rear_Left(Me.obj_no, _Y) = rear_left_ypos
+        Sharing_Rear_Right(Me.obj_no, _X) = rear_right_xpos
+        Sharing_Rear_Right(Me.obj_no, _Y) = rear_right_ypos
     End Sub
 
     ''' <summary>
@@ -161,20 +161,20 @@ Public Class Frm_Car
     ''' trail the current ones by one tick.
     ''' </summary>
     Private Sub CarOldSet()
-        Sharing_OldCenter(Me.obj_no, 0) = Sharing_Center(Me.obj_no, 0)
-        Sharing_OldCenter(Me.obj_no, 1) = Sharing_Center(Me.obj_no, 1)
+        Sharing_OldCenter(Me.obj_no, _X) = Sharing_Center(Me.obj_no, _X)
+        Sharing_OldCenter(Me.obj_no, _Y) = Sharing_Center(Me.obj_no, _Y)
 
-        Sharing_OldFront_Left(Me.obj_no, 0) = Sharing_Front_Left(Me.obj_no, 0)
-        Sharing_OldFront_Left(Me.obj_no, 1) = Sharing_Front_Left(Me.obj_no, 1)
+        Sharing_OldFront_Left(Me.obj_no, _X) = Sharing_Front_Left(Me.obj_no, _X)
+        Sharing_OldFront_Left(Me.obj_no, _Y) = Sharing_Front_Left(Me.obj_no, _Y)
 
-        Sharing_OldFront_Right(Me.obj_no, 0) = Sharing_Front_Right(Me.obj_no, 0)
-        Sharing_OldFront_Right(Me.obj_no, 1) = Sharing_Front_Right(Me.obj_no, 1)
+        Sharing_OldFront_Right(Me.obj_no, _X) = Sharing_Front_Right(Me.obj_no, _X)
+        Sharing_OldFront_Right(Me.obj_no, _Y) = Sharing_Front_Right(Me.obj_no, _Y)
 
-        Sharing_OldRear_Left(Me.obj_no, 0) = Sharing_Rear_Left(Me.obj_no, 0)
-        Sharing_OldRear_Left(Me.obj_no, 1) = Sharing_Rear_Left(Me.obj_no, 1)
+        Sharing_OldRear_Left(Me.obj_no, _X) = Sharing_Rear_Left(Me.obj_no, _X)
+        Sharing_OldRear_Left(Me.obj_no, _Y) = Sharing_Rear_Left(Me.obj_no, _Y)
 
-        Sharing_OldRear_Right(Me.obj_no, 0) = Sharing_Rear_Right(Me.obj_no, 0)
-        Sharing_OldRear_Right(Me.obj_no, 1) = Sharing_Rear_Right(Me.obj_no, 1)
+        Sharing_OldRear_Right(Me.obj_no, _X) = Sharing_Rear_Right(Me.obj_no, _X)
+        Sharing_OldRear_Right(Me.obj_no, _Y) = Sharing_Rear_Right(Me.obj_no, _Y)
     End Sub
 
     Private Sub CarMove()

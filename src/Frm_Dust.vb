@@ -41,8 +41,8 @@ Public Class Frm_Dust
         dust_turn = Sharing_Turn(obj_no)
 
         ' This centres the window on the object's centre point.
-        Me.Left = CInt((Sharing_Center(obj_no, 0) - Me.Width / 2))
-        Me.Top = CInt((Sharing_Center(obj_no, 1) - Me.Height / 2))
+        Me.Left = CInt(Sharing_Center(obj_no, _X) - Me.Width / 2)
+        Me.Top = CInt(Sharing_Center(obj_no, _Y) - Me.Height / 2)
 
         ' Turn 0 shows the unrotated PictureBox1 image. DustImageSet draws only for -1 and 1, and
         ' any other value keeps the previous frame. A rotated frame that is replaced is freed.

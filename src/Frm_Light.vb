@@ -36,8 +36,8 @@ Public Class Frm_Light
         light_img_dir = Sharing_Dir(obj_no)
 
         ' This centres the window on the tracked point, e.g. width 100 at x 300 gives Left 250.
-        Me.Left = CInt((Sharing_Light(obj_no, 0) - Me.Width / 2))
-        Me.Top = CInt((Sharing_Light(obj_no, 1) - Me.Height / 2))
+        Me.Left = CInt(Sharing_Light(obj_no, _X) - Me.Width / 2)
+        Me.Top = CInt(Sharing_Light(obj_no, _Y) - Me.Height / 2)
         LightImageSet()
     End Sub
     Private Sub LightImageSet()

@@ -124,16 +124,16 @@ Public Class MainFrm
         If Tiye_Line = 1 Then
             ' Each wheel's mark runs from its previous point to its current one. Row 0 is the
             ' first car, and front and rear wheels take their widths from f_size and r_size.
-            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldFront_Left(0, 0), Sharing_OldFront_Left(0, 1), Sharing_Front_Left(0, 0), Sharing_Front_Left(0, 1), f_size(Sharing_No(0)))
-            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldRear_Left(0, 0), Sharing_OldRear_Left(0, 1), Sharing_Rear_Left(0, 0), Sharing_Rear_Left(0, 1), r_size(Sharing_No(0)))
-            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldFront_Right(0, 0), Sharing_OldFront_Right(0, 1), Sharing_Front_Right(0, 0), Sharing_Front_Right(0, 1), f_size(Sharing_No(0)))
-            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldRear_Right(0, 0), Sharing_OldRear_Right(0, 1), Sharing_Rear_Right(0, 0), Sharing_Rear_Right(0, 1), r_size(Sharing_No(0)))
+            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldFront_Left(0, _X), Sharing_OldFront_Left(0, _Y), Sharing_Front_Left(0, _X), Sharing_Front_Left(0, _Y), f_size(Sharing_No(0)))
+            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldRear_Left(0, _X), Sharing_OldRear_Left(0, _Y), Sharing_Rear_Left(0, _X), Sharing_Rear_Left(0, _Y), r_size(Sharing_No(0)))
+            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldFront_Right(0, _X), Sharing_OldFront_Right(0, _Y), Sharing_Front_Right(0, _X), Sharing_Front_Right(0, _Y), f_size(Sharing_No(0)))
+            DrawLine(car_dirt(Sharing_No(0)), Sharing_OldRear_Right(0, _X), Sharing_OldRear_Right(0, _Y), Sharing_Rear_Right(0, _X), Sharing_Rear_Right(0, _Y), r_size(Sharing_No(0)))
 
             If Running_count = 2 Then
-                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldFront_Left(1, 0), Sharing_OldFront_Left(1, 1), Sharing_Front_Left(1, 0), Sharing_Front_Left(1, 1), f_size(Sharing_No(1)))
-                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldRear_Left(1, 0), Sharing_OldRear_Left(1, 1), Sharing_Rear_Left(1, 0), Sharing_Rear_Left(1, 1), r_size(Sharing_No(1)))
-                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldFront_Right(1, 0), Sharing_OldFront_Right(1, 1), Sharing_Front_Right(1, 0), Sharing_Front_Right(1, 1), f_size(Sharing_No(1)))
-                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldRear_Right(1, 0), Sharing_OldRear_Right(1, 1), Sharing_Rear_Right(1, 0), Sharing_Rear_Right(1, 1), r_size(Sharing_No(1)))
+                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldFront_Left(1, _X), Sharing_OldFront_Left(1, _Y), Sharing_Front_Left(1, _X), Sharing_Front_Left(1, _Y), f_size(Sharing_No(1)))
+                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldRear_Left(1, _X), Sharing_OldRear_Left(1, _Y), Sharing_Rear_Left(1, _X), Sharing_Rear_Left(1, _Y), r_size(Sharing_No(1)))
+                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldFront_Right(1, _X), Sharing_OldFront_Right(1, _Y), Sharing_Front_Right(1, _X), Sharing_Front_Right(1, _Y), f_size(Sharing_No(1)))
+                DrawLine(car_dirt(Sharing_No(1)), Sharing_OldRear_Right(1, _X), Sharing_OldRear_Right(1, _Y), Sharing_Rear_Right(1, _X), Sharing_Rear_Right(1, _Y), r_size(Sharing_No(1)))
             End If
         End If
         ' Each car gets the other car's number.

@@ -49,9 +49,9 @@
     <Test> Public Sub OneCarDrivesWithItsDust()
         saver = StartSaver("[OPTION]" & vbLf & "RUN=1" & vbLf)
         Pump(300)
-        Dim x As Integer = Parameter.Sharing_Center(0, 0), y As Integer = Parameter.Sharing_Center(0, 1)
+        Dim x As Integer = Parameter.Sharing_Center(0, Parameter._X), y As Integer = Parameter.Sharing_Center(0, Parameter._Y)
         Pump(500)
-        Assert.AreNotEqual(New Point(x, y), New Point(Parameter.Sharing_Center(0, 0), Parameter.Sharing_Center(0, 1)))
+        Assert.AreNotEqual(New Point(x, y), New Point(Parameter.Sharing_Center(0, Parameter._X), Parameter.Sharing_Center(0, Parameter._Y)))
         Dim cars As List(Of Frm_Car) = Forms(Of Frm_Car)()
         Assert.AreEqual(1, cars.Count)
         Assert.AreEqual(1, Forms(Of Frm_Dust)().Count)
@@ -87,9 +87,9 @@
         Dim passed As New List(Of Point)
         For i As Integer = 1 To 60
             Pump(50)
-            passed.Add(New Point(Parameter.Sharing_Rear_Left(0, 0), Parameter.Sharing_Rear_Left(0, 1)))
+            passed.Add(New Point(Parameter.Sharing_Rear_Left(0, Parameter._X), Parameter.Sharing_Rear_Left(0, Parameter._Y)))
         Next
-        Dim centre As New Point(Parameter.Sharing_Center(0, 0), Parameter.Sharing_Center(0, 1))
+        Dim centre As New Point(Parameter.Sharing_Center(0, Parameter._X), Parameter.Sharing_Center(0, Parameter._Y))
         Dim behind As List(Of Point) = passed.Where(Function(p) p.X > 5 And p.X < 1000 And p.Y > 5 And p.Y < 740 And
             Math.Abs(p.X - centre.X) + Math.Abs(p.Y - centre.Y) > 200).ToList()
         Assume.That(behind.Count, Iz.GreaterThan(0), "the car did not cross the screen")
