@@ -100,7 +100,7 @@ Public Class Frm_Car
         Dim rear_left_xpos As Integer = center_xpos + R_Lx(Me.car_no)
         Dim rear_left_ypos As Integer = center_ypos + R_Ly(Me.car_no)
 
-        'rear_rignt
+        'rear_right
         Dim rear_right_xpos As Integer = center_xpos + R_Rx(Me.car_no)
         Dim rear_right_ypos As Integer = center_ypos + R_Ry(Me.car_no)
 
@@ -128,7 +128,7 @@ Public Class Frm_Car
         rear_left_xpos = turned_x + center_xpos
         rear_left_ypos = turned_y + center_ypos
 
-        'rear_rignt
+        'rear_right
         x_pos = rear_right_xpos - center_xpos
         y_pos = rear_right_ypos - center_ypos
         turned_x = Math.Cos(ToRadian(angle)) * x_pos + Math.Sin(ToRadian(angle)) * y_pos

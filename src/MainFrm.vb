@@ -2,14 +2,14 @@ Public Class MainFrm
     '車クラス 
     Dim car1 As New Frm_Car
     Dim car2 As New Frm_Car
-    '電気クラス
+    'ライトクラス
     Dim light1 As New Frm_Light
     Dim light2 As New Frm_Light
     'ほこりクラス
     Dim dust1 As New Frm_Dust
     Dim dust2 As New Frm_Dust
 
-    'マウスカーソル移動量保存変数 
+    'マウスカーソル位置保存変数 
     Dim CurX As Integer
     Dim CurY As Integer
 
@@ -18,7 +18,7 @@ Public Class MainFrm
     ' One generator for every tick: generators made within one clock tick share their seed.
     Shared rnd As New Random
     Private Sub MainFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'マウスカーソル移動量を取得
+        'マウスカーソル位置を取得
         CurX = Cursor.Position.X
         CurY = Cursor.Position.Y
         'マウスカーソルを非表示にする
@@ -41,10 +41,9 @@ Public Class MainFrm
             Timer2.Enabled = True
             'さくら
         ElseIf Sakura_Run = 1 Then
-            'キャッチのさくら
             Timer2.Interval = 50
             Timer2.Enabled = True
-            'オーストラリアの紅葉の場合
+            '紅葉の場合
         ElseIf Kouyou_Run = 1 Then
             Timer2.Interval = 200
             Timer2.Enabled = True
@@ -55,9 +54,9 @@ Public Class MainFrm
 
         '夜間走行無しの場合
         If Night_Run = 0 Then
-            'ほこりの覆せる物体を決める
+            'ほこりが追う物体を決める
             dust1.Object_No(0)
-            'タイヤを引き裂く物体を決める
+            '車の物体番号を決める
             car1.Object_No(0)
             '1台目
             dust1.Show(Me)
@@ -81,7 +80,7 @@ Public Class MainFrm
             End If
 
         Else       '夜間走行有りの場合
-            'タイヤを引き裂く物体を決める
+            '車の物体番号を決める
             car1.Object_No(0)
             light1.Object_No(0)
             '1台目

@@ -1,38 +1,38 @@
 Module Parameter
-    ' 共有エリア電算機台数
+    ' 物体ごとの車番号
     Public Sharing_No(1) As Integer
-    ' 起動エリア電算機分割作成数
+    ' もう一台の車番号
     Public Sharing_Sub_No(1) As Integer
-    ' 抑制方向
+    ' 車画像の角度
     Public Sharing_Dir(1) As Integer
     ' 旋回方向
     Public Sharing_Turn(1) As Integer
-    ' 共有エリア基準座標
+    ' 前回の中心座標
     Public Sharing_OldCenter(1, 1) As Integer
-    ' 共有エリア前左座標
+    ' 前回の前輪左座標
     Public Sharing_OldFront_Left(1, 1) As Integer
-    ' 共有エリア前右座標
+    ' 前回の前輪右座標
     Public Sharing_OldFront_Right(1, 1) As Integer
-    ' 共有エリア後左座標
+    ' 前回の後輪左座標
     Public Sharing_OldRear_Left(1, 1) As Integer
-    ' 共有エリア後右座標
+    ' 前回の後輪右座標
     Public Sharing_OldRear_Right(1, 1) As Integer
 
-    ' 配分済エリア基準座標
+    ' 中心座標
     Public Sharing_Center(1, 1) As Integer
-    ' 配分済エリア前左座標
+    ' 前輪左座標
     Public Sharing_Front_Left(1, 1) As Integer
-    ' 配分済エリア前右座標
+    ' 前輪右座標
     Public Sharing_Front_Right(1, 1) As Integer
-    ' 配分済エリア後左座標
+    ' 後輪左座標
     Public Sharing_Rear_Left(1, 1) As Integer
-    ' 配分済エリア後右座標
+    ' 後輪右座標
     Public Sharing_Rear_Right(1, 1) As Integer
-    ' 配分済エリアライト座標
+    ' ライト座標
     Public Sharing_Light(1, 1) As Integer
 
     '====================================
-    '   DRSS用:地域別色別版権ファイル名・色別色別パレット・色別名称
+    '   DRSS用:DRDファイル名・パレット・色別名称
     '          色別馬力・色別トルク・車重・愛情度・汚れ具合・痛み具合
     '          グリップ・スピード、出走回数・洗車回数・修理回数
     '          難易度・色別燃料・燃料タンク容量
@@ -40,9 +40,9 @@ Module Parameter
     '                     前輪左・前輪右座標、後輪左・後輪右座標
     '          前輪径・後輪径
     '====================================
-    ' 地域別色別版権ファイル名
+    ' DRDファイル名
     Public drd_name() As String = New String(My.Resources._car_count) {}
-    ' 色別色別パレット
+    ' パレット
     Public Palette(My.Resources._car_count, 2) As System.Drawing.Bitmap
     ' 色別名称
     Public car_name() As String = New String(My.Resources._car_count) {}
@@ -140,7 +140,7 @@ Module Parameter
            Night_Run, Snow_Run, Sakura_Run, Kouyou_Run As Integer
 
 
-    'ウィンドウ間の共有エリア座標を得る
+    '全画面を覆うエリア座標を得る
     Public Sub Get_Area()
         Dim i As Integer
         ' The loop runs up to the count captured at module start, not the current length of
@@ -189,9 +189,9 @@ Module Parameter
         ' Put_Parameter then writes the L back into VER.
         If drd_check = False Then drss_ver = "L"
 
-        'Drawインターバル
+        '走行台数
         Running_count = Val(Ini.GetIni("OPTION", "RUN", "1", drss_ini_file))
-        '停止/移動
+        'タイヤ跡
         Tiye_Line = Val(Ini.GetIni("OPTION", "TIYE", "0", drss_ini_file))
         '携帯モード
         Touch_Check = Val(Ini.GetIni("OPTION", "TOUCH", "0", drss_ini_file))
@@ -231,9 +231,9 @@ Module Parameter
     Public Sub Put_Parameter()
         'バージョン
         Ini.PutIni("DRSS", "VER", drss_ver & Trim(Str(drss_ver_no)), drss_ini_file)
-        'Drawインターバル
+        '走行台数
         Ini.PutIni("OPTION", "RUN", Trim(Str(Running_count)), drss_ini_file)
-        '停止/移動
+        'タイヤ跡
         Ini.PutIni("OPTION", "TIYE", Trim(Str(Tiye_Line)), drss_ini_file)
         'アニメーション
         Ini.PutIni("OPTION", "NIGHT", Trim(Str(Night_Run)), drss_ini_file)

@@ -1,4 +1,4 @@
-''' <summary>The rules under the jobs: INI access through Ini.vb and the Calc functions.</summary>
+''' <summary>The rules under the settings and add-on cars: INI access through Ini.vb and the Calc functions.</summary>
 <TestFixture> Public Class RulesTests
     <Test> Public Sub PutIniCreatesAndReplacesKeysThatGetIniReadsWithoutCase()
         Dim file As String = TempName() & ".ini"
