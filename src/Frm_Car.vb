@@ -335,10 +335,10 @@ Public Class Frm_Car
                 car_love(Me.car_no) = 0
             End If
 
-            ' Each respawn takes 10% of car_fuel off fuelMax, with a floor of 0.
-            car_fuelMax(Me.car_no) = car_fuelMax(Me.car_no) - (car_fuel(Me.car_no) * 0.1)
-            If car_fuelMax(Me.car_no) < 0 Then
-                car_fuelMax(Me.car_no) = 0
+            ' Each respawn takes 10% of car_fuel off car_fuelmax, with a floor of 0.
+            car_fuelmax(Me.car_no) = car_fuelmax(Me.car_no) - (car_fuel(Me.car_no) * 0.1)
+            If car_fuelmax(Me.car_no) < 0 Then
+                car_fuelmax(Me.car_no) = 0
             End If
         End If
 
