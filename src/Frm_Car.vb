@@ -22,8 +22,6 @@ Public Class Frm_Car
     Dim car_speedY As Integer
     Dim car_width As Integer
     Dim car_height As Integer
-    ' One generator for all cars: generators made within one clock tick share their seed.
-    Shared rnd As New Random
 
     ''' <summary>
     ''' Order matters: pick the car and spawn point, compute its points, copy them to the Old arrays

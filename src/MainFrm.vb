@@ -15,8 +15,6 @@ Public Class MainFrm
 
     '軌跡の色
     Dim tiye_color As Color = Color.Black
-    ' One generator for every tick: generators made within one clock tick share their seed.
-    Shared rnd As New Random
     Private Sub MainFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'マウスカーソル位置を取得
         CurX = Cursor.Position.X

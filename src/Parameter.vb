@@ -135,6 +135,9 @@ Module Parameter
     Public drd_path As String
     '台数
     Public car_select_count As Integer
+    ' One generator for the cars' spawns and turns and the seasons: generators made within one
+    ' clock tick share their seed.
+    Public rnd As New Random
     '状態フラグ
     Public Running_count, Tiye_Line, Touch_Check, _
            Night_Run, Snow_Run, Sakura_Run, Kouyou_Run As Integer
