@@ -405,11 +405,8 @@ Public Class Frm_Car
     End Sub
 
     Private Sub CarImageSet()
-        ' Color.Black matches the form's TransparencyKey. Refresh repaints the box at once. The
-        ' bitmap that the new one replaces is freed.
-        Dim old As Image = Me.Car.Image
-        Me.Car.Image = Rotate(Me.Palette1.Image, Me.car_img_dir, Color.Black)
-        If Not old Is Nothing Then old.Dispose()
+        ' Color.Black matches the form's TransparencyKey. Refresh repaints the box at once.
+        ShowRotated(Me.Car, Me.Palette1.Image, Me.car_img_dir, Color.Black)
         Me.Car.Refresh()
     End Sub
 

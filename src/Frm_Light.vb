@@ -41,10 +41,8 @@ Public Class Frm_Light
         LightImageSet()
     End Sub
     Private Sub LightImageSet()
-        ' A new rotated bitmap is built on every tick, and the one it replaces is freed.
-        Dim old As Image = Light.Image
-        Light.Image = Rotate(Palette1.Image, light_img_dir, Color.Gray)
-        If Not old Is Nothing Then old.Dispose()
+        ' A new rotated bitmap is built on every tick.
+        ShowRotated(Light, Palette1.Image, light_img_dir, Color.Gray)
         Light.Refresh()
     End Sub
     Sub Object_No(ByVal o_no As Integer)

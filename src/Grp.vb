@@ -40,4 +40,11 @@ Module Grp
         img.Dispose()
         Return dst
     End Function
+
+    ''' <summary>Shows Source turned by Degree in Box and frees the picture that it replaces.</summary>
+    Public Sub ShowRotated(ByVal Box As PictureBox, ByVal Source As Image, ByVal Degree As Integer, ByVal BackColor As Color)
+        Dim old As Image = Box.Image
+        Box.Image = Rotate(Source, Degree, BackColor)
+        If Not old Is Nothing Then old.Dispose()
+    End Sub
 End Module

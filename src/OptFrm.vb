@@ -152,10 +152,8 @@ Public Class OptFrm
         ' Two degrees per tick, so one full turn takes 180 ticks; the angle wraps at 360.
         car_img_dir = (car_img_dir + 2) Mod 360
         ' PictureBox2 holds the chosen car, so a new selection keeps spinning from the current
-        ' angle. The bitmap that the new one replaces is freed.
-        Dim old As Image = CarSelect.Image
-        CarSelect.Image = Grp.Rotate(PictureBox2.Image, car_img_dir, Color.Black)
-        If Not old Is Nothing Then old.Dispose()
+        ' angle.
+        Grp.ShowRotated(CarSelect, PictureBox2.Image, car_img_dir, Color.Black)
     End Sub
 
     'セレクト車表示
